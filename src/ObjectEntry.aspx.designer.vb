@@ -394,7 +394,7 @@ Partial Public Class ObjectEntry
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents gvwList As Global.KMobile.Web.UI.WebControls.CompleteGridView
+    Protected WithEvents gvwList As Global.SolvaLin.Web.UI.WebControls.CompleteGridView
 
     '''<summary>
     '''odsgvwList control.

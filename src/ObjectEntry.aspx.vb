@@ -183,7 +183,7 @@ Partial Public Class ObjectEntry
                     strREcType = fupImage.PostedFile.FileName
                     ' Fetch the file name out of the path.
                     strREcType = Mid(strREcType, InStrRev(strREcType, "\") + 1, Len(strREcType))
-                    strREcType = "FrontBanner_" + CurrentPK + System.IO.Path.GetExtension(fupImage.PostedFile.FileName)
+                    strREcType = "FrontBanner_" + CStr(BOMain.ST_tblObjectMst.GetNewID) + System.IO.Path.GetExtension(fupImage.PostedFile.FileName)
                     fupImage.PostedFile.SaveAs(Server.MapPath("../Banner/" & strREcType))
                 End If
             ElseIf CDbl(Me.Request.QueryString("ID")) <> 0 Then
@@ -204,9 +204,9 @@ Partial Public Class ObjectEntry
 
                 CurrentPK = CStr(BOMain.ST_tblObjectMst.GetNewID)
                 txtObjectID.Text = CurrentPK
-                BOMain.ST_tblObjectMst.InsertRow(CLng(CurrentPK), txtObjectTitle.Text, txtObjectName.Text, CLng(ddlParent.SelectedValue), txtAssemblyName.Text, ddlRecordType.SelectedValue, ddlObjectType.SelectedValue, chkIsActive.Checked, "", txtPageContents.Content, "", "", 0L, "", CInt(txtOrderNo.Text), CInt(txtSubOrderNo.Text), chkIsFront.Checked, chkIsStatic.Checked, strREcType, txtPageTitle.Text, txtMetaDescription.Text, txtObjectID.Text)
+                BOMain.ST_tblObjectMst.InsertRow(CLng(CurrentPK), txtObjectTitle.Text, txtObjectName.Text, CLng(ddlParent.SelectedValue), txtAssemblyName.Text, ddlRecordType.SelectedValue, ddlObjectType.SelectedValue, chkIsActive.Checked, "", txtPageContents.Content, "", "", 0L, "", CInt(txtOrderNo.Text), CInt(txtSubOrderNo.Text), chkIsFront.Checked, chkIsStatic.Checked, strREcType, txtPageTitle.Text, txtMetaDescription.Text, txtPageKeywords.Text)
             Else
-                BOMain.ST_tblObjectMst.UpdateRow(CLng(txtObjectID.Text), txtObjectTitle.Text, txtObjectName.Text, CLng(ddlParent.SelectedValue), txtAssemblyName.Text, ddlRecordType.SelectedValue, ddlObjectType.SelectedValue, chkIsActive.Checked, "", txtPageContents.Content, "", "", 0L, "", CInt(txtOrderNo.Text), CInt(txtSubOrderNo.Text), chkIsFront.Checked, chkIsStatic.Checked, strREcType, txtPageTitle.Text, txtMetaDescription.Text, txtObjectID.Text, CLng(txtObjectID.Text))
+                BOMain.ST_tblObjectMst.UpdateRow(CLng(txtObjectID.Text), txtObjectTitle.Text, txtObjectName.Text, CLng(ddlParent.SelectedValue), txtAssemblyName.Text, ddlRecordType.SelectedValue, ddlObjectType.SelectedValue, chkIsActive.Checked, "", txtPageContents.Content, "", "", 0L, "", CInt(txtOrderNo.Text), CInt(txtSubOrderNo.Text), chkIsFront.Checked, chkIsStatic.Checked, strREcType, txtPageTitle.Text, txtMetaDescription.Text, txtPageKeywords.Text, CLng(txtObjectID.Text))
             End If
 
         Catch ex As Exception

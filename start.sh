@@ -6,7 +6,7 @@ cd "$(dirname "$0")"
 mkdir -p run
 
 service postgresql start >/dev/null
-until runuser -u postgres -- pg_isready -q; do sleep 1; done
+timeout 60 bash -c 'until pg_isready -q -h 127.0.0.1; do sleep 1; done'
 pg() { runuser -u postgres -- psql -qtAc "$1"; }
 [ "$(pg "SELECT 1 FROM pg_roles WHERE rolname = 'objectentry'")" = 1 ] || pg "CREATE ROLE objectentry LOGIN PASSWORD 'objectentry'"
 [ "$(pg "SELECT 1 FROM pg_database WHERE datname = 'objectentry'")" = 1 ] || pg "CREATE DATABASE objectentry OWNER objectentry"

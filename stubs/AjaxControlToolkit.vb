@@ -29,12 +29,12 @@ Namespace AjaxControlToolkit.HTMLEditor
         Protected Overrides Sub OnPreRender(ByVal e As EventArgs)
             MyBase.OnPreRender(e)
             Page.ClientScript.RegisterOnSubmitStatement(Me.GetType(), ClientID, String.Format( _
-                "document.getElementById('{0}').value = encodeURIComponent(document.getElementById('{0}_text').value);", ClientID))
+                "document.getElementById('{0}_value').value = encodeURIComponent(document.getElementById('{0}_text').value);", ClientID))
         End Sub
 
         Protected Overrides Sub RenderContents(ByVal writer As HtmlTextWriter)
             writer.Write("<textarea id=""{0}_text"" style=""width: 100%; height: 100%"">{1}</textarea>", ClientID, HttpUtility.HtmlEncode(Content))
-            writer.Write("<input type=""hidden"" id=""{0}"" name=""{1}"" value=""{2}"" />", ClientID, UniqueID, HttpUtility.HtmlAttributeEncode(Uri.EscapeDataString(Content)))
+            writer.Write("<input type=""hidden"" id=""{0}_value"" name=""{1}"" value=""{2}"" />", ClientID, UniqueID, HttpUtility.HtmlAttributeEncode(Uri.EscapeDataString(Content)))
         End Sub
 
         Public Function LoadPostData(ByVal postDataKey As String, ByVal postCollection As System.Collections.Specialized.NameValueCollection) As Boolean Implements IPostBackDataHandler.LoadPostData

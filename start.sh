@@ -10,7 +10,7 @@ timeout 60 bash -c 'until pg_isready -q -h 127.0.0.1; do sleep 1; done'
 pg() { runuser -u postgres -- psql -qtAc "$1"; }
 [ "$(pg "SELECT 1 FROM pg_roles WHERE rolname = 'objectentry'")" = 1 ] || pg "CREATE ROLE objectentry LOGIN PASSWORD 'objectentry'"
 [ "$(pg "SELECT 1 FROM pg_database WHERE datname = 'objectentry'")" = 1 ] || pg "CREATE DATABASE objectentry OWNER objectentry"
-PGPASSWORD=objectentry psql -q -h 127.0.0.1 -U objectentry -d objectentry -v ON_ERROR_STOP=1 -f db/schema.sql
+PGPASSWORD=objectentry PGOPTIONS='-c client_min_messages=warning' psql -q -h 127.0.0.1 -U objectentry -d objectentry -v ON_ERROR_STOP=1 -f db/schema.sql
 
 dotnet build src/App.vbproj -nologo -v quiet
 

@@ -13,7 +13,7 @@ Namespace AjaxControlToolkit.HTMLEditor
 
         Public Property Content() As String
             Get
-                Return CStr(IIf(ViewState("Content") Is Nothing, "", ViewState("Content")))
+                Return If(CStr(ViewState("Content")), "")
             End Get
             Set(ByVal value As String)
                 ViewState("Content") = value
@@ -34,11 +34,11 @@ Namespace AjaxControlToolkit.HTMLEditor
 
         Protected Overrides Sub RenderContents(ByVal writer As HtmlTextWriter)
             writer.Write("<textarea id=""{0}_text"" style=""width: 100%; height: 100%"">{1}</textarea>", ClientID, HttpUtility.HtmlEncode(Content))
-            writer.Write("<input type=""hidden"" id=""{0}_value"" name=""{1}"" value=""{2}"" />", ClientID, UniqueID, HttpUtility.HtmlAttributeEncode(Uri.EscapeDataString(Content)))
+            writer.Write("<input type=""hidden"" id=""{0}_value"" name=""{1}"" value=""{2}"" />", ClientID, UniqueID, HttpUtility.HtmlAttributeEncode(HttpUtility.UrlEncode(Content)))
         End Sub
 
         Public Function LoadPostData(ByVal postDataKey As String, ByVal postCollection As System.Collections.Specialized.NameValueCollection) As Boolean Implements IPostBackDataHandler.LoadPostData
-            Content = Uri.UnescapeDataString(postCollection(postDataKey))
+            Content = HttpUtility.UrlDecode(postCollection(postDataKey))
             Return False
         End Function
 

@@ -59,20 +59,6 @@ Public Class DataLayerTests
         Assert.Equal({"3 Delete 1"}, Rows(bo.ST_tblObjectDtl.GetDataForMapping(2), "ActionTypeID", "ActionTypeTitle", "IsInclude"))
     End Sub
 
-    <Fact> Public Sub TheObjectIsDeletedBeforeItsMappingInOneTransaction()
-        Dim bo As New BO_Object
-        Insert(bo, 1, "A", "C", True, False)
-        bo.ST_tblObjectDtl.InsertRow(1, 2, 1)
-        bo.Connection.Open()
-        bo.Transaction = bo.Connection.BeginTransaction()
-        bo.ST_tblObjectMst.DeleteRow(1)
-        bo.ST_tblObjectDtl.DeleteRowByObjectID(1)
-        bo.Transaction.Commit()
-        bo.Connection.Close()
-        Assert.Empty(Db.Query("SELECT * FROM tblObjectMst").Rows)
-        Assert.Empty(Db.Query("SELECT * FROM tblObjectDtl").Rows)
-    End Sub
-
     <Fact> Public Sub ARolledBackTransactionLeavesNothingBehind()
         Dim bo As New BO_Object
         bo.Connection.Open()

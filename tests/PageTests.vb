@@ -107,7 +107,7 @@ Public Class PageTests
         Assert.Matches("<input [^>]*disabled=""disabled""[^>]*txtObjectID|txtObjectID""[^>]*disabled=""disabled""", page.Html)
         Assert.Equal("Title|Name|Asm|3|4|PT|MD|KW|FrontBanner_8.png|<p>Body</p>",
                      String.Join("|", From id In {"txtObjectTitle", "txtObjectName", "txtAssemblyName", "txtOrderNo", "txtSubOrderNo", "txtPageTitle", "txtMetaDescription", "txtPageKeywords", "hidImage", "txtPageContents"}
-                                      Select If(id = "txtPageContents", Uri.UnescapeDataString(page.Value(id)), page.Value(id))))
+                                      Select If(id = "txtPageContents", Net.WebUtility.UrlDecode(page.Value(id)), page.Value(id))))
         Assert.Matches("selected=""selected"" value=""D""", Regex.Match(page.Html, "ddlRecordType""[\s\S]*?</select>").Value)
         Assert.Matches("selected=""selected"" value=""7""", Regex.Match(page.Html, "ddlParent""[\s\S]*?</select>").Value)
         Assert.Matches("selected=""selected"" value=""R""", Regex.Match(page.Html, "ddlObjectType""[\s\S]*?</select>").Value)
@@ -150,7 +150,7 @@ Public Class PageTests
         page.Open()
         page.Post(Changes("btnUpload", "txtPageContents", "Text"), fileControl:="FileUpload1", fileName:="picture.png", file:=Png())
         Dim content As String = "Text<img src = '..\EditorImages\picture.png' alt = 'picture.png' />"
-        Assert.Equal(content, Uri.UnescapeDataString(page.Value("txtPageContents")))
+        Assert.Equal(content, Net.WebUtility.UrlDecode(page.Value("txtPageContents")))
         Assert.Equal(Png(), File.ReadAllBytes(Path.Combine(WebRoot, "EditorImages", "picture.png")))
         page.Post(Changes("btnInsert"))
         Assert.Equal(content, Stored(1, "Description"))
@@ -158,7 +158,7 @@ Public Class PageTests
         File.Delete(Path.Combine(WebRoot, "EditorImages", "fake.png"))
         page.Open()
         page.Post(Changes("btnUpload", "txtPageContents", "Text"), fileControl:="FileUpload1", fileName:="fake.png", file:=System.Text.Encoding.ASCII.GetBytes("not an image"))
-        Assert.Equal("Text", Uri.UnescapeDataString(page.Value("txtPageContents")))
+        Assert.Equal("Text", Net.WebUtility.UrlDecode(page.Value("txtPageContents")))
         Assert.False(File.Exists(Path.Combine(WebRoot, "EditorImages", "fake.png")))
     End Sub
 

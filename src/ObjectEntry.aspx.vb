@@ -147,14 +147,16 @@ Partial Public Class ObjectEntry
                 Me.Session("ReturnPage") = "ObjectEntry.aspx"
             End If
         Catch ex As Exception
-            If BOMain.Connection.State = ConnectionState.Open Then BOMain.Transaction.Rollback()
+            ' Dispose rolls back a transaction still pending and passes over one already committed.
+            If BOMain.Connection.State = ConnectionState.Open Then BOMain.Transaction.Dispose()
             If BOMain.Connection.State = ConnectionState.Open Then BOMain.Connection.Close()
 
-            If boCompanyObject.Connection.State = ConnectionState.Open Then boCompanyObject.Transaction.Rollback()
+            If boCompanyObject.Connection.State = ConnectionState.Open Then boCompanyObject.Transaction.Dispose()
             If boCompanyObject.Connection.State = ConnectionState.Open Then boCompanyObject.Connection.Close()
             Session("TranStatus") = "Failed to save Data!"
             Me.Session("ReturnPage") = "ObjectEntry.aspx"
             lblError.Text = CStr(Session("TranStatus"))
+            Exit Sub
         End Try
         Response.Redirect("ObjectEntry.aspx")
     End Sub
@@ -267,8 +269,11 @@ Partial Public Class ObjectEntry
             BOMain.Transaction.Commit()
             If BOMain.Connection.State = ConnectionState.Open Then BOMain.Connection.Close()
         Catch ex As Exception
-            If BOMain.Connection.State = ConnectionState.Open Then BOMain.Transaction.Rollback()
+            If BOMain.Connection.State = ConnectionState.Open Then BOMain.Transaction.Dispose()
             If BOMain.Connection.State = ConnectionState.Open Then BOMain.Connection.Close()
+            lblError.Text = ex.Message
+            e.Cancel = True
+            Exit Sub
         End Try
         Response.Redirect("ObjectEntry.aspx")
     End Sub

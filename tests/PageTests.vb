@@ -126,6 +126,13 @@ Public Class PageTests
         Assert.Equal("New title|new, words|5|FrontBanner_1.png", Stored(1, "ObjectTitle", "PageKeyword", "OrderNo", "ObjectImage"))
         Assert.Equal({2L}, From r As DataRow In Db.Query("SELECT ActionTypeID FROM tblObjectDtl WHERE ObjectID = 1").Rows Select CLng(r(0)))
         Assert.Equal(1, Db.Query("SELECT * FROM tblObjectMst").Rows.Count)
+
+        ' Deleted by another user while open here: the mapping's check fails the commit.
+        page.Open("?ID=1")
+        Db.Query("DELETE FROM tblObjectDtl; DELETE FROM tblObjectMst")
+        page.Post(Changes("btnInsert", "txtObjectTitle", "Lost"))
+        Assert.Contains("Failed to save Data!", page.Html)
+        Assert.Equal(0, Db.Query("SELECT * FROM tblObjectDtl").Rows.Count)
     End Sub
 
     <Fact> Public Sub DeleteRemovesTheObjectAndItsMapping()

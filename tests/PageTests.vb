@@ -129,7 +129,7 @@ Public Class PageTests
 
         ' Deleted by another user while open here: the mapping's check fails the commit.
         page.Open("?ID=1")
-        Db.Query("DELETE FROM tblObjectDtl; DELETE FROM tblObjectMst")
+        Db.Reset()
         page.Post(Changes("btnInsert", "txtObjectTitle", "Lost"))
         Assert.Contains("Failed to save Data!", page.Html)
         Assert.Equal(0, Db.Query("SELECT * FROM tblObjectDtl").Rows.Count)

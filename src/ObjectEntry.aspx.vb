@@ -9,7 +9,7 @@ Partial Public Class ObjectEntry
     Private lblMasterErrorLabel As Label
     Dim boCompanyObject As New BO_CompanyObject
     Dim BOMain As New BO_Object
-    Private strID As Long
+    Private lngObjectID As Long
 
 
 #Region "Event Handlers"
@@ -24,7 +24,7 @@ Partial Public Class ObjectEntry
             If Not (Me.Request.QueryString("Id") Is Nothing) Then
                 If Not Me.IsPostBack Then
                     hidFormMode.Value = "Edit"
-                    strID = CLng(Me.Request.QueryString("ID").ToString)
+                    lngObjectID = CLng(Me.Request.QueryString("ID").ToString)
                     txtObjectID.Enabled = False
                     Call FillParentObject()
                     Call Display()
@@ -60,7 +60,7 @@ Partial Public Class ObjectEntry
         Else
             pnlForm.GroupingText = "Update Object"
             Dim dt As New DataTable
-            dt.Merge(BOMain.ST_tblObjectMst.GetDatabyKey(strID))
+            dt.Merge(BOMain.ST_tblObjectMst.GetDatabyKey(lngObjectID))
             txtObjectID.Text = dt.Rows(0).Item("ObjectID").ToString
             txtObjectName.Text = dt.Rows(0).Item("ObjectName").ToString
             txtObjectTitle.Text = dt.Rows(0).Item("ObjectTitle").ToString
@@ -105,17 +105,17 @@ Partial Public Class ObjectEntry
     End Sub
 
     Private Function CreateDetailDatatable() As DataTable
-        Dim dtRole As New DataTable
-        dtRole.Columns.Clear()
-        dtRole.Columns.Add("ActionTypeID", GetType(Long))
-        dtRole.Columns.Add("ActionTypeTitle", GetType(String))
-        dtRole.Columns.Add("IsInclude", GetType(Long))
+        Dim dtDetail As New DataTable
+        dtDetail.Columns.Clear()
+        dtDetail.Columns.Add("ActionTypeID", GetType(Long))
+        dtDetail.Columns.Add("ActionTypeTitle", GetType(String))
+        dtDetail.Columns.Add("IsInclude", GetType(Long))
 
         Dim dcColumns(0) As DataColumn
-        dcColumns(0) = dtRole.Columns("ActionTypeID")
-        dtRole.PrimaryKey = dcColumns
+        dcColumns(0) = dtDetail.Columns("ActionTypeID")
+        dtDetail.PrimaryKey = dcColumns
 
-        Return dtRole
+        Return dtDetail
     End Function
 #End Region
 
@@ -178,26 +178,26 @@ Partial Public Class ObjectEntry
 
     Private Sub SaveMaster()
         Dim CurrentPK As String = txtObjectID.Text
-        Dim strREcType As String = ""
+        Dim strObjectImage As String = ""
         Try
             If CDbl(Me.Request.QueryString("ID")) = 0 Then
                 If fupImage.HasFile AndAlso IsImageFile(fupImage) Then
-                    strREcType = fupImage.PostedFile.FileName
+                    strObjectImage = fupImage.PostedFile.FileName
                     ' Fetch the file name out of the path.
-                    strREcType = Mid(strREcType, InStrRev(strREcType, "\") + 1, Len(strREcType))
-                    strREcType = "FrontBanner_" + CStr(BOMain.ST_tblObjectMst.GetNewID) + System.IO.Path.GetExtension(fupImage.PostedFile.FileName)
-                    fupImage.PostedFile.SaveAs(Server.MapPath("../Banner/" & strREcType))
+                    strObjectImage = Mid(strObjectImage, InStrRev(strObjectImage, "\") + 1, Len(strObjectImage))
+                    strObjectImage = "FrontBanner_" + CStr(BOMain.ST_tblObjectMst.GetNewID) + System.IO.Path.GetExtension(fupImage.PostedFile.FileName)
+                    fupImage.PostedFile.SaveAs(Server.MapPath("../Banner/" & strObjectImage))
                 End If
             ElseIf CDbl(Me.Request.QueryString("ID")) <> 0 Then
 
                 If fupImage.HasFile AndAlso IsImageFile(fupImage) Then
-                    strREcType = fupImage.PostedFile.FileName
+                    strObjectImage = fupImage.PostedFile.FileName
                     ' Fetch the file name out of the path.
-                    strREcType = Mid(strREcType, InStrRev(strREcType, "\") + 1, Len(strREcType))
-                    strREcType = "FrontBanner_" + txtObjectID.Text + System.IO.Path.GetExtension(fupImage.PostedFile.FileName)
-                    fupImage.PostedFile.SaveAs(Server.MapPath("../Banner/" & strREcType))
+                    strObjectImage = Mid(strObjectImage, InStrRev(strObjectImage, "\") + 1, Len(strObjectImage))
+                    strObjectImage = "FrontBanner_" + txtObjectID.Text + System.IO.Path.GetExtension(fupImage.PostedFile.FileName)
+                    fupImage.PostedFile.SaveAs(Server.MapPath("../Banner/" & strObjectImage))
                 Else
-                    strREcType = hidImage.Value
+                    strObjectImage = hidImage.Value
                 End If
             End If
 
@@ -206,9 +206,9 @@ Partial Public Class ObjectEntry
 
                 CurrentPK = CStr(BOMain.ST_tblObjectMst.GetNewID)
                 txtObjectID.Text = CurrentPK
-                BOMain.ST_tblObjectMst.InsertRow(CLng(CurrentPK), txtObjectTitle.Text, txtObjectName.Text, CLng(ddlParent.SelectedValue), txtAssemblyName.Text, ddlRecordType.SelectedValue, ddlObjectType.SelectedValue, chkIsActive.Checked, "", txtPageContents.Content, "", "", 0L, "", CInt(txtOrderNo.Text), CInt(txtSubOrderNo.Text), chkIsFront.Checked, chkIsStatic.Checked, strREcType, txtPageTitle.Text, txtMetaDescription.Text, txtPageKeywords.Text)
+                BOMain.ST_tblObjectMst.InsertRow(CLng(CurrentPK), txtObjectTitle.Text, txtObjectName.Text, CLng(ddlParent.SelectedValue), txtAssemblyName.Text, ddlRecordType.SelectedValue, ddlObjectType.SelectedValue, chkIsActive.Checked, "", txtPageContents.Content, "", "", 0L, "", CInt(txtOrderNo.Text), CInt(txtSubOrderNo.Text), chkIsFront.Checked, chkIsStatic.Checked, strObjectImage, txtPageTitle.Text, txtMetaDescription.Text, txtPageKeywords.Text)
             Else
-                BOMain.ST_tblObjectMst.UpdateRow(CLng(txtObjectID.Text), txtObjectTitle.Text, txtObjectName.Text, CLng(ddlParent.SelectedValue), txtAssemblyName.Text, ddlRecordType.SelectedValue, ddlObjectType.SelectedValue, chkIsActive.Checked, "", txtPageContents.Content, "", "", 0L, "", CInt(txtOrderNo.Text), CInt(txtSubOrderNo.Text), chkIsFront.Checked, chkIsStatic.Checked, strREcType, txtPageTitle.Text, txtMetaDescription.Text, txtPageKeywords.Text, CLng(txtObjectID.Text))
+                BOMain.ST_tblObjectMst.UpdateRow(CLng(txtObjectID.Text), txtObjectTitle.Text, txtObjectName.Text, CLng(ddlParent.SelectedValue), txtAssemblyName.Text, ddlRecordType.SelectedValue, ddlObjectType.SelectedValue, chkIsActive.Checked, "", txtPageContents.Content, "", "", 0L, "", CInt(txtOrderNo.Text), CInt(txtSubOrderNo.Text), chkIsFront.Checked, chkIsStatic.Checked, strObjectImage, txtPageTitle.Text, txtMetaDescription.Text, txtPageKeywords.Text, CLng(txtObjectID.Text))
             End If
 
         Catch ex As Exception

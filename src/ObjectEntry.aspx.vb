@@ -24,7 +24,7 @@ Partial Public Class ObjectEntry
             If Not (Me.Request.QueryString("Id") Is Nothing) Then
                 If Not Me.IsPostBack Then
                     hidFormMode.Value = "Edit"
-                    lngObjectID = CLng(Me.Request.QueryString("ID").ToString)
+                    lngObjectID = CLng(Me.Request.QueryString("ID"))
                     txtObjectID.Enabled = False
                     Call FillParentObject()
                     Call Display()
@@ -55,7 +55,7 @@ Partial Public Class ObjectEntry
     Private Sub Display()
 
 
-        If hidFormMode.Value.ToString.ToUpper = "ADD" Then
+        If hidFormMode.Value.ToUpper = "ADD" Then
             pnlForm.GroupingText = "Add Object"
         Else
             pnlForm.GroupingText = "Update Object"
@@ -89,14 +89,10 @@ Partial Public Class ObjectEntry
     Private Sub DisplayDetail()
 
         Dim BO As New BO_ActionType
-        Dim dt As New DataTable
-        Dim dtTemp As New DataTable
-        dtTemp = CreateDetailDatatable()
+        Dim dtTemp As DataTable = CreateDetailDatatable()
         dtTemp.Merge(BO.ST_tblActionType.GetDatabyForMapping())
         If hidFormMode.Value = "Edit" Then
             Dim ObjectID As Long = CLng(txtObjectID.Text)
-            dt = BOMain.ST_tblObjectDtl.GetDataForMapping(ObjectID)
-
             dtTemp.Merge(BOMain.ST_tblObjectDtl.GetDataForMapping(ObjectID))
         End If
 
@@ -168,7 +164,7 @@ Partial Public Class ObjectEntry
     Private Sub FillParentObject()
         Dim BO As New BO_Object
         ddlParent.Items.Clear()
-        ddlParent.Items.Add(New ListItem("Select", CStr(0)))
+        ddlParent.Items.Add(New ListItem("Select", "0"))
         Dim dt As DataTable = BO.ST_tblObjectMst.GetParentDataFront
         ddlParent.DataTextField = "ObjectTitle"
         ddlParent.DataValueField = "ObjectID"
@@ -202,7 +198,7 @@ Partial Public Class ObjectEntry
             End If
 
 
-            If hidFormMode.Value.ToString.ToUpper = "ADD" Then
+            If hidFormMode.Value.ToUpper = "ADD" Then
 
                 CurrentPK = CStr(BOMain.ST_tblObjectMst.GetNewID)
                 txtObjectID.Text = CurrentPK
@@ -242,7 +238,7 @@ Partial Public Class ObjectEntry
 
     Private Sub SaveCompanyObject()
 
-        If hidFormMode.Value.ToString.ToUpper = "ADD" Then
+        If hidFormMode.Value.ToUpper = "ADD" Then
             Dim intCompany As Integer = CInt(Request.Cookies("CompanyID").Value)
             Dim dt As DataTable
             dt = boCompanyObject.ST_CompanyObject.GetDatabyKey(intCompany, CLng(txtObjectID.Text))

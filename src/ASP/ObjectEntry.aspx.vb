@@ -514,7 +514,6 @@ Public Class controlpanel_objectentry_aspx
     ''' </summary>
     Public Sub __DataBinding__control20(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As CheckBox = CType(sender, CheckBox)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         ' Binding is skipped when there is no current data item, which leaves the box at its
         ' default unchecked state.
         If Me.Page.GetDataItem() IsNot Nothing Then
@@ -538,7 +537,6 @@ Public Class controlpanel_objectentry_aspx
     ''' </summary>
     Public Sub __DataBinding__control21(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As HiddenField = CType(sender, HiddenField)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         If Me.Page.GetDataItem() IsNot Nothing Then
             target.Value = System.Convert.ToString(Me.Eval("ActionTypeID"), System.Globalization.CultureInfo.CurrentCulture)
         End If
@@ -1010,7 +1008,6 @@ Public Class controlpanel_objectentry_aspx
     ''' </summary>
     Public Sub __DataBinding__control29(ByVal sender As Object, ByVal e As EventArgs)
         Dim target As CheckBox = CType(sender, CheckBox)
-        Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         If Me.Page.GetDataItem() IsNot Nothing Then
             target.Checked = CBool(Me.Eval("IsActive"))
         End If
